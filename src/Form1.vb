@@ -1,0 +1,110 @@
+Imports Microsoft.Office.Tools
+
+Public Class Form1
+
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+
+        Dim addToNumber = Me.txtNumberToDial.Text
+
+        ' Only an empty box is rejected. Spaces or letters pass.
+        If addToNumber <> "" Then
+
+            Me.ToolStripStatusLabel1.Text = "Attempting call to: " & addToNumber
+
+            Dim request As New Tordabex
+
+            request.NumberToContact = addToNumber
+            request.CallOrSMS = "call"
+
+            request.DialNumber()
+
+            ' Any other code leaves the "Attempting call" text in place.
+            Select Case request.ServerRepsonseCode
+                Case "200"
+                    Me.ToolStripStatusLabel1.Text = "Call to " & request.NumberToContact & " successfully placed"
+                Case "error"
+                    Me.ToolStripStatusLabel1.Text = "Call Failed: " & request.ServerRepsonseDescription
+            End Select
+
+
+        Else
+            Me.ToolStripStatusLabel1.Text = "Please enter a valid number to contact"
+        End If
+
+    End Sub
+
+
+    'End of Button1
+    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+
+        'Clear the status messages
+        Me.ToolStripStatusLabel1.Text = ""
+        Me.ToolStripStatusLabel2.Text = ""
+
+    End Sub
+
+    Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs) Handles SMSTextBox.TextChanged
+
+        ' Keep this in step with SMSTextBox.MaxLength (160). For example, 37 typed characters
+        ' leave 123.
+        Dim maxLength As Integer = 160
+        Dim messageLength As Integer = Me.SMSTextBox.TextLength
+        Dim charsRemaining As Integer = maxLength - messageLength
+        ' Clears the last call or SMS result while the message is being edited.
+        Me.ToolStripStatusLabel1.Text = ""
+        Me.ToolStripStatusLabel2.Text = "SMS Length: " & messageLength.ToString() & "(Characters remaining:" & charsRemaining & ")"
+
+    End Sub
+
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+
+        Dim addToNumber = Me.txtNumberToDial.Text
+
+        If addToNumber <> "" Then
+
+            Me.ToolStripStatusLabel1.Text = "Sending SMS to: " & addToNumber
+
+            Dim request As New Tordabex
+
+            request.NumberToContact = addToNumber
+            request.SMSMessage = Me.SMSTextBox.Text
+            request.CallOrSMS = "sms"
+
+            request.DialNumber()
+
+            Select Case request.ServerRepsonseCode
+                Case "200"
+                    Me.ToolStripStatusLabel1.Text = "SMS to " & request.NumberToContact & " successfully sent"
+                Case "error"
+                    Me.ToolStripStatusLabel1.Text = "Call Failed: " & request.ServerRepsonseDescription
+            End Select
+
+
+        Else
+            Me.ToolStripStatusLabel1.Text = "Please enter a valid number to SMS"
+        End If
+
+    End Sub
+
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
+
+        Dim setupPanel As New Form2
+        ' Opened modeless, so every click opens another setup window.
+        setupPanel.Show()
+
+    End Sub
+
+    Private Sub ListView1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListView1.SelectedIndexChanged
+
+        ' This event also fires when the selection is cleared, leaving no selected item.
+        If Me.ListView1.SelectedItems.Count > 0 Then
+
+            ' The second column holds the number, so each item needs at least two subitems.
+            ' MultiSelect is off, so item 0 is the only selection.
+            Me.txtNumberToDial.Text = Me.ListView1.SelectedItems(0).SubItems.Item(1).Text
+
+        End If
+
+    End Sub
+
+End Class
