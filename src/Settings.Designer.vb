@@ -14,6 +14,22 @@ Partial Friend NotInheritable Class MySettings
             Return defaultInstance
         End Get
     End Property
+    
+    <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+     Global.System.Configuration.DefaultSettingValueAttribute("https://call-api.tordabex.com/0.9.3/call")>  _
+    Public ReadOnly Property CallAddress() As String
+        Get
+            Return CType(Me("CallAddress"),String)
+        End Get
+    End Property
+    
+    <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+     Global.System.Configuration.DefaultSettingValueAttribute("https://call-api.tordabex.net/0.9.3/sms")>  _
+    Public ReadOnly Property SMSAddress() As String
+        Get
+            Return CType(Me("SMSAddress"),String)
+        End Get
+    End Property
 End Class
 
 Namespace My

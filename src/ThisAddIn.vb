@@ -68,7 +68,7 @@ Public Class ThisAddIn
     ''' </summary>
     Public Function CollectContactNumbers()
         Dim strClass As String = "0006F03A-0000-0000-C000-000000000046"
-        Dim outlootApp As Outlook.Application = Activator.CreateInstance(Type.GetTypeFromCLSID(New Guid(strClass)))
+        Dim outlootApp As Outlook.Application = Me.Application
         Dim stringList As New Dictionary(Of String, String)
         Dim ContactItm As Outlook.ContactItem
         ContactItm = outlootApp.Application.Session.GetItemFromID(CallContactButton.Parameter)
@@ -84,6 +84,10 @@ Public Class ThisAddIn
         stringList.Add("Primary", ContactItm.PrimaryTelephoneNumber)
         Return stringList
     End Function
+
+    Private Sub ThisAddIn_Startup()
+        AddHandler Application.ItemContextMenuDisplay, AddressOf Application_ItemContextMenuDisplay
+    End Sub
 
     Private Sub ThisAddIn_Shutdown() Handles Me.Shutdown
 

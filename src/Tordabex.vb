@@ -64,8 +64,8 @@ Public Class Tordabex
         Try
 
             Dim strWebAddress As String = "https://call-api.tordabex.com/0.9.3/call"
-            Dim apiCallWebRequestAddress As New Uri("https://call-api.tordabex.com/0.9.3/call")
-            Dim apiSMSWebRequestAddress As New Uri("https://call-api.tordabex.net/0.9.3/sms")
+            Dim apiCallWebRequestAddress As New Uri(My.Settings.CallAddress)
+            Dim apiSMSWebRequestAddress As New Uri(My.Settings.SMSAddress)
             Dim tordabexCallSettings = New TordabexRegistrySettings
 
             tordabexCallSettings.GetSettingsFromRegistry() 'Get settings off the registry
