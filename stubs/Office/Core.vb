@@ -9,7 +9,6 @@ Namespace Microsoft.Office.Core
     End Enum
 
     Public Enum RibbonControlSize
-        RibbonControlSizeRegular = 0
         RibbonControlSizeLarge = 1
     End Enum
 

@@ -11,7 +11,6 @@ Imports Microsoft.VisualStudio.Tools.Applications.Runtime
 
 Namespace Microsoft.VisualStudio.Tools.Applications.Runtime
 
-    <AttributeUsage(AttributeTargets.Class)>
     Public NotInheritable Class StartupObjectAttribute
         Inherits Attribute
 
@@ -43,12 +42,11 @@ Namespace Microsoft.Office.Tools
 
     Public Class CustomTaskPaneCollection
         Inherits Component
-        Implements ISupportInitialize
 
-        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        Public Sub BeginInit()
         End Sub
 
-        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        Public Sub EndInit()
         End Sub
     End Class
 
@@ -153,8 +151,7 @@ End Namespace
 Namespace Microsoft.Office.Tools.Ribbon
 
     Public Enum RibbonControlIdType
-        Custom
-        Office
+        Office = 1
     End Enum
 
     Public Class RibbonControlId

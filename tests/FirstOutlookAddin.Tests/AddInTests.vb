@@ -10,7 +10,6 @@ Imports Xunit
 ''' <summary>An Outlook item that is not a contact (a note, class 44).</summary>
 Public Class NoteItem
     Public ReadOnly Property [Class] As Integer = 44
-    Public ReadOnly Property EntryID As String = "NOTE"
 End Class
 
 ''' <summary>Jobs 1 to 4 and 10, through the add-in as the Outlook stand-in starts it.</summary>
