@@ -91,10 +91,11 @@ Public Class Tordabex
                         ' be set before GetRequestStream.
                         apiCallWebRequest.ContentLength = byte1.Length
 
-                        Dim apiCallWebRequestStream As Stream = apiCallWebRequest.GetRequestStream()
-                        apiCallWebRequestStream.Write(byte1, 0, byte1.Length)
-                        ' Closing the stream completes the body before the response is requested.
-                        apiCallWebRequestStream.Close()
+                        Using apiCallWebRequestStream As Stream = apiCallWebRequest.GetRequestStream()
+                            apiCallWebRequestStream.Write(byte1, 0, byte1.Length)
+                            ' Closing the stream completes the body before the response is requested.
+                            apiCallWebRequestStream.Close()
+                        End Using
 
                         ' A non-success HTTP status throws a WebException here, so only success
                         ' codes reach the lines below; failures end in the Catch.
@@ -125,9 +126,10 @@ Public Class Tordabex
                         apiSMSWebRequest.ContentType = "application/x-www-form-urlencoded"
                         apiSMSWebRequest.ContentLength = byte1.Length
 
-                        Dim apiSMSWebRequestStream As Stream = apiSMSWebRequest.GetRequestStream()
-                        apiSMSWebRequestStream.Write(byte1, 0, byte1.Length)
-                        apiSMSWebRequestStream.Close()
+                        Using apiSMSWebRequestStream As Stream = apiSMSWebRequest.GetRequestStream()
+                            apiSMSWebRequestStream.Write(byte1, 0, byte1.Length)
+                            apiSMSWebRequestStream.Close()
+                        End Using
 
                         Dim apiSMSWebRequestResponse As WebResponse = apiSMSWebRequest.GetResponse()
 
@@ -146,6 +148,11 @@ Public Class Tordabex
             ' exception text as the description.
             Me.HTTPstatusCode = "error"
             Me.HTTPstatusDescription = ex.Message
+            ' An HTTP error status leaves its response on the WebException; closing it frees the
+            ' connection.
+            If TypeOf ex Is WebException AndAlso CType(ex, WebException).Response IsNot Nothing Then
+                CType(ex, WebException).Response.Close()
+            End If
         End Try
 
 

@@ -48,7 +48,7 @@ Public Class TordabexRegistrySettings
     ''' </summary>
     Public Sub SaveSettingsToRegistry()
 
-        My.Computer.Registry.CurrentUser.CreateSubKey("Software\TordabexSettings")
+        My.Computer.Registry.CurrentUser.CreateSubKey("Software\TordabexSettings").Close()
 
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\TordabexSettings", "callExtension", Me.strCallExtension)
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\TordabexSettings", "callAuthToken", Me.strCallAuthToken)
