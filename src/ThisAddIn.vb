@@ -67,11 +67,9 @@ Public Class ThisAddIn
     ''' distinct, so Add never meets a duplicate.
     ''' </summary>
     Public Function CollectContactNumbers()
-        Dim strClass As String = "0006F03A-0000-0000-C000-000000000046"
-        Dim outlootApp As Outlook.Application = Me.Application
         Dim stringList As New Dictionary(Of String, String)
         Dim ContactItm As Outlook.ContactItem
-        ContactItm = outlootApp.Application.Session.GetItemFromID(CallContactButton.Parameter)
+        ContactItm = Me.Application.Session.GetItemFromID(CallContactButton.Parameter)
         stringList.Add("Assistant", ContactItm.AssistantTelephoneNumber)
         stringList.Add("Business", ContactItm.BusinessTelephoneNumber)
         stringList.Add("Business 2", ContactItm.Business2TelephoneNumber)

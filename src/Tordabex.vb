@@ -63,7 +63,6 @@ Public Class Tordabex
 
         Try
 
-            Dim strWebAddress As String = "https://call-api.tordabex.com/0.9.3/call"
             Dim apiCallWebRequestAddress As New Uri(My.Settings.CallAddress)
             Dim apiSMSWebRequestAddress As New Uri(My.Settings.SMSAddress)
             Dim tordabexCallSettings = New TordabexRegistrySettings

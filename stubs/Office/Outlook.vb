@@ -10,12 +10,6 @@ Namespace Microsoft.Office.Interop.Outlook
 
         Public ReadOnly Property Session As New [NameSpace]
 
-        Public ReadOnly Property Application As Application
-            Get
-                Return Me
-            End Get
-        End Property
-
         ''' <summary>What Outlook does when the user right-clicks a selection of items.</summary>
         Public Sub PerformItemContextMenuDisplay(commandBar As CommandBar, selection As Selection)
             RaiseEvent ItemContextMenuDisplay(commandBar, selection)
