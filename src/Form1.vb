@@ -19,11 +19,11 @@ Public Class Form1
             request.DialNumber()
 
             ' Any other code leaves the "Attempting call" text in place.
-            Select Case request.ServerRepsonseCode
+            Select Case request.ServerResponseCode
                 Case "200"
                     Me.ToolStripStatusLabel1.Text = "Call to " & request.NumberToContact & " successfully placed"
                 Case "error"
-                    Me.ToolStripStatusLabel1.Text = "Call Failed: " & request.ServerRepsonseDescription
+                    Me.ToolStripStatusLabel1.Text = "Call Failed: " & request.ServerResponseDescription
             End Select
 
 
@@ -72,11 +72,11 @@ Public Class Form1
 
             request.DialNumber()
 
-            Select Case request.ServerRepsonseCode
+            Select Case request.ServerResponseCode
                 Case "200"
                     Me.ToolStripStatusLabel1.Text = "SMS to " & request.NumberToContact & " successfully sent"
                 Case "error"
-                    Me.ToolStripStatusLabel1.Text = "Call Failed: " & request.ServerRepsonseDescription
+                    Me.ToolStripStatusLabel1.Text = "Call Failed: " & request.ServerResponseDescription
             End Select
 
 

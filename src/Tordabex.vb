@@ -7,7 +7,7 @@ Imports System.Text.RegularExpressions
 
 ''' <summary>
 ''' Places a call or sends an SMS through the Tordabex web service. Set CallOrSMS, NumberToContact
-''' and, for SMS, SMSMessage before DialNumber; results land in the two ServerRepsonse properties.
+''' and, for SMS, SMSMessage before DialNumber; results land in the two ServerResponse properties.
 ''' </summary>
 Public Class Tordabex
 
@@ -24,13 +24,13 @@ Public Class Tordabex
         End Set
     End Property
 
-    Public ReadOnly Property ServerRepsonseCode As String
+    Public ReadOnly Property ServerResponseCode As String
         Get
             Return Me.HTTPstatusCode
         End Get
     End Property
 
-    Public ReadOnly Property ServerRepsonseDescription As String
+    Public ReadOnly Property ServerResponseDescription As String
         Get
             Return Me.HTTPstatusDescription
         End Get
