@@ -45,9 +45,8 @@ Public Class Form1
 
     Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs) Handles SMSTextBox.TextChanged
 
-        ' Keep this in step with SMSTextBox.MaxLength (160). For example, 37 typed characters
-        ' leave 123.
-        Dim maxLength As Integer = 160
+        ' For example, 37 typed characters leave 123 of the 160.
+        Dim maxLength As Integer = Me.SMSTextBox.MaxLength
         Dim messageLength As Integer = Me.SMSTextBox.TextLength
         Dim charsRemaining As Integer = maxLength - messageLength
         ' Clears the last call or SMS result while the message is being edited.
