@@ -43,7 +43,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs) Handles SMSTextBox.TextChanged
+    Private Sub SMSTextBox_TextChanged(sender As Object, e As EventArgs) Handles SMSTextBox.TextChanged
 
         ' For example, 37 typed characters leave 123 of the 160.
         Dim maxLength As Integer = Me.SMSTextBox.MaxLength

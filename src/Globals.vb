@@ -99,7 +99,7 @@ Friend NotInheritable Class ThisRibbonCollection
 
     <Global.System.Diagnostics.CodeAnalysis.SuppressMessage("Microsoft.Performance", "CA1811:AvoidUncalledPrivateCode"), _
      Global.System.Diagnostics.DebuggerNonUserCode()> _
-    Friend ReadOnly Property Ribbon1() As VoIPRibbon
+    Friend ReadOnly Property VoIPRibbon() As VoIPRibbon
         Get
             Return Me.GetRibbon(Of VoIPRibbon)()
         End Get

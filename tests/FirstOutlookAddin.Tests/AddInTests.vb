@@ -35,7 +35,7 @@ Public Class AddInTests
         Assert.Same(host.AddIn, Globals.ThisAddIn)
         Assert.NotNull(Globals.Factory)
         Assert.NotNull(host.AddIn.CustomTaskPanes)
-        Dim ribbon = Globals.Ribbons.Ribbon1
+        Dim ribbon = Globals.Ribbons.VoIPRibbon
         Assert.Same(host.Ribbons.Single(), ribbon)
         Assert.Equal("Tab1", ribbon.Tabs.Single().Name)
         Assert.Equal("Tordabex", ribbon.Tabs.Single().Groups.Single().Label)
@@ -70,7 +70,7 @@ Public Class AddInTests
 
     <Fact>
     Public Sub RibbonButtonOpensTheFormWithAnEmptyList()
-        Using form = OpenedForm(AddressOf Globals.Ribbons.Ribbon1.btnTordabexPopup.PerformClick)
+        Using form = OpenedForm(AddressOf Globals.Ribbons.VoIPRibbon.btnTordabexPopup.PerformClick)
             Assert.Equal("Call or Message Contact", form.Text)
             Assert.Empty(Rows(form))
         End Using
