@@ -4,16 +4,16 @@ Public Class Form1
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
 
-        Dim addToNumber = Me.txtNumberToDial.Text
+        Dim numberToContact = Me.txtNumberToDial.Text
 
         ' Only an empty box is rejected. Spaces or letters pass.
-        If addToNumber <> "" Then
+        If numberToContact <> "" Then
 
-            Me.ToolStripStatusLabel1.Text = "Attempting call to: " & addToNumber
+            Me.ToolStripStatusLabel1.Text = "Attempting call to: " & numberToContact
 
             Dim request As New Tordabex
 
-            request.NumberToContact = addToNumber
+            request.NumberToContact = numberToContact
             request.CallOrSMS = "call"
 
             request.DialNumber()
@@ -57,15 +57,15 @@ Public Class Form1
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
 
-        Dim addToNumber = Me.txtNumberToDial.Text
+        Dim numberToContact = Me.txtNumberToDial.Text
 
-        If addToNumber <> "" Then
+        If numberToContact <> "" Then
 
-            Me.ToolStripStatusLabel1.Text = "Sending SMS to: " & addToNumber
+            Me.ToolStripStatusLabel1.Text = "Sending SMS to: " & numberToContact
 
             Dim request As New Tordabex
 
-            request.NumberToContact = addToNumber
+            request.NumberToContact = numberToContact
             request.SMSMessage = Me.SMSTextBox.Text
             request.CallOrSMS = "sms"
 

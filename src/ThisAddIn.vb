@@ -67,20 +67,20 @@ Public Class ThisAddIn
     ''' distinct, so Add never meets a duplicate.
     ''' </summary>
     Public Function CollectContactNumbers()
-        Dim stringList As New Dictionary(Of String, String)
+        Dim contactNumbers As New Dictionary(Of String, String)
         Dim ContactItm As Outlook.ContactItem
         ContactItm = Me.Application.Session.GetItemFromID(CallContactButton.Parameter)
-        stringList.Add("Assistant", ContactItm.AssistantTelephoneNumber)
-        stringList.Add("Business", ContactItm.BusinessTelephoneNumber)
-        stringList.Add("Business 2", ContactItm.Business2TelephoneNumber)
-        stringList.Add("Car", ContactItm.CarTelephoneNumber)
-        stringList.Add("Company", ContactItm.CompanyMainTelephoneNumber)
-        stringList.Add("Home", ContactItm.HomeTelephoneNumber)
-        stringList.Add("Home 2", ContactItm.Home2TelephoneNumber)
-        stringList.Add("Mobile Telephone", ContactItm.MobileTelephoneNumber)
-        stringList.Add("Other", ContactItm.OtherTelephoneNumber)
-        stringList.Add("Primary", ContactItm.PrimaryTelephoneNumber)
-        Return stringList
+        contactNumbers.Add("Assistant", ContactItm.AssistantTelephoneNumber)
+        contactNumbers.Add("Business", ContactItm.BusinessTelephoneNumber)
+        contactNumbers.Add("Business 2", ContactItm.Business2TelephoneNumber)
+        contactNumbers.Add("Car", ContactItm.CarTelephoneNumber)
+        contactNumbers.Add("Company", ContactItm.CompanyMainTelephoneNumber)
+        contactNumbers.Add("Home", ContactItm.HomeTelephoneNumber)
+        contactNumbers.Add("Home 2", ContactItm.Home2TelephoneNumber)
+        contactNumbers.Add("Mobile Telephone", ContactItm.MobileTelephoneNumber)
+        contactNumbers.Add("Other", ContactItm.OtherTelephoneNumber)
+        contactNumbers.Add("Primary", ContactItm.PrimaryTelephoneNumber)
+        Return contactNumbers
     End Function
 
     Private Sub ThisAddIn_Startup()

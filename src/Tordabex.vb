@@ -83,15 +83,15 @@ Public Class Tordabex
                         apiCallWebRequest.Method = "POST"
 
                         Dim strPostData As String = "auth=" + tordabexCallSettings.callAuthToken + "&extension=" + tordabexCallSettings.callExtension + "&destination=" + Me.strNumberToContact
-                        Dim byte1 As Byte() = Encoding.UTF8.GetBytes(strPostData)
+                        Dim postDataBytes As Byte() = Encoding.UTF8.GetBytes(strPostData)
 
                         apiCallWebRequest.ContentType = "application/x-www-form-urlencoded"
                         ' Uses the byte count of the UTF-8 body, not the character count, and must
                         ' be set before GetRequestStream.
-                        apiCallWebRequest.ContentLength = byte1.Length
+                        apiCallWebRequest.ContentLength = postDataBytes.Length
 
                         Using apiCallWebRequestStream As Stream = apiCallWebRequest.GetRequestStream()
-                            apiCallWebRequestStream.Write(byte1, 0, byte1.Length)
+                            apiCallWebRequestStream.Write(postDataBytes, 0, postDataBytes.Length)
                             ' Closing the stream completes the body before the response is requested.
                             apiCallWebRequestStream.Close()
                         End Using
@@ -120,13 +120,13 @@ Public Class Tordabex
                         ' EscapeDataString keeps &, = and spaces in the message from breaking the
                         ' form fields. A message left as Nothing throws and ends in the Catch.
                         Dim strPostData As String = "auth=" + tordabexCallSettings.SMSAuthToken + "&originator=" + tordabexCallSettings.SMSOriginatorNumber + "&destination=" + Me.strNumberToContact + "&message=" + Uri.EscapeDataString(Me.strSMSMessage)
-                        Dim byte1 As Byte() = Encoding.UTF8.GetBytes(strPostData)
+                        Dim postDataBytes As Byte() = Encoding.UTF8.GetBytes(strPostData)
 
                         apiSMSWebRequest.ContentType = "application/x-www-form-urlencoded"
-                        apiSMSWebRequest.ContentLength = byte1.Length
+                        apiSMSWebRequest.ContentLength = postDataBytes.Length
 
                         Using apiSMSWebRequestStream As Stream = apiSMSWebRequest.GetRequestStream()
-                            apiSMSWebRequestStream.Write(byte1, 0, byte1.Length)
+                            apiSMSWebRequestStream.Write(postDataBytes, 0, postDataBytes.Length)
                             apiSMSWebRequestStream.Close()
                         End Using
 
